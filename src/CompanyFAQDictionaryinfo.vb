@@ -21,6 +21,6 @@ Public Class cCompanyFAQDictionary_grid
     End Sub
 End Class
 
-Partial Class CompanyFAQDictionarygrid
+Partial Public Class CompanyFAQDictionarygrid
     Public CompanyFAQDictionary_grid As cCompanyFAQDictionary_grid
 End Class

@@ -48,15 +48,15 @@ Public Class cField
         End Get
     End Property
 
-    ' The lookup's options {value, text}, read once, after a "Please select" option
+    ' The lookup's options (item 0 the value, item 1 the text), read once, after a "Please select" option
     Public Function LookupList() As ArrayList
         If Lookup Is Nothing Then
-            Lookup = New ArrayList From {New Object() {"", AspNetMaker9_Travel_System_Centralized.Language.Phrase("PleaseSelect")}}
+            Lookup = New ArrayList From {LookupOption("", AspNetMaker9_Travel_System_Centralized.Language.Phrase("PleaseSelect"))}
             Using conn As DbConnection = AspNetMaker9_Travel_System_Centralized.ew_Connect(), cmd As DbCommand = conn.CreateCommand()
                 cmd.CommandText = LookupSql
                 Using reader As DbDataReader = cmd.ExecuteReader()
                     While reader.Read()
-                        Lookup.Add(New Object() {Convert.ToString(reader(0)), AspNetMaker9_Travel_System_Centralized.ew_HtmlEncode(reader(1))})
+                        Lookup.Add(LookupOption(Convert.ToString(reader(0)), AspNetMaker9_Travel_System_Centralized.ew_HtmlEncode(reader(1))))
                     End While
                 End Using
             End Using
@@ -64,11 +64,15 @@ Public Class cField
         Return Lookup
     End Function
 
+    Private Shared Function LookupOption(value As String, text As String) As OrderedDictionary
+        Return New OrderedDictionary From {{"value", value}, {"text", text}}
+    End Function
+
     ' Sets ViewValue from CurrentValue and, for an input row, EditValue
     Public Sub Render(input As Boolean)
         ViewValue = CurrentValue
         If LookupSql IsNot Nothing Then
-            For Each item As Object() In LookupList()
+            For Each item As OrderedDictionary In LookupList()
                 If AspNetMaker9_Travel_System_Centralized.ew_NotEmpty(CurrentValue) AndAlso AspNetMaker9_Travel_System_Centralized.ew_SameStr(item(0), CurrentValue) Then ViewValue = item(1)
             Next
         ElseIf DateFormat > 0 Then
