@@ -140,4 +140,26 @@ Public Class GridTests
         Assert.Contains("Add Blank Row", page)
         Assert.Equal(0, CountShown(grid, master, "Valid"))
     End Sub
+
+    ' Jobs 4 and 6 together: an edit that the database refuses comes back as the edit grid with the
+    ' typed values, and a row deleted before it stays deleted when the corrected grid is saved
+    <Theory, MemberData(NameOf(AllGrids))>
+    Public Sub RefusedEdit_KeepsTheTypedValuesAndTheDeletedRow(name As String)
+        Dim grid As GridInfo = Grids(name), master As Integer = NewMaster()
+        AddRows(grid, master, "First", "Second")
+        Dim form As List(Of KeyValuePair(Of String, String)) = FormOf(GetPage(grid.HostUrl(master, "edit")))
+        SetValue(form, "x1_" & grid.TextField, "")
+        SetValue(form, "k2_action", "delete")
+        SetValue(form, "a_confirm", "confirm")
+        Dim page As String = PostPage(grid.HostUrl(master, "edit"), form)
+        Assert.Contains("ewErrorMessage", page)
+        Assert.Matches(InputWith(grid, 1, ""), page)
+        Assert.DoesNotContain("name=""x2_" & grid.TextField & """", page)
+        Assert.Equal({1, 1}, {"First", "Second"}.Select(Function(text) CountShown(grid, master, text)))
+        Dim retry As List(Of KeyValuePair(Of String, String)) = FormOf(page)
+        FillRow(grid, retry, 1, "Fixed")
+        SetValue(retry, "a_confirm", "confirm")
+        Assert.Contains("Update succeeded", PostPage(grid.HostUrl(master, "edit"), retry))
+        Assert.Equal({1, 0, 0}, {"Fixed", "First", "Second"}.Select(Function(text) CountShown(grid, master, text)))
+    End Sub
 End Class
