@@ -24,14 +24,9 @@ Public Class cGrid
     Public Sub Page_Init()
         Page.ObjForm = New cFormObj
         ' The hosting page shows the buttons that fit this grid's action
-        If TypeOf MasterPage Is DictionaryGridHost Then CType(MasterPage, DictionaryGridHost).Grid = Me
+        Dim host As DictionaryGridHost = TryCast(AspNetMaker9_Travel_System_Centralized.MasterPage, DictionaryGridHost)
+        If host IsNot Nothing Then host.Grid = Me
     End Sub
-
-    Private ReadOnly Property MasterPage As Object
-        Get
-            Return AspNetMaker9_Travel_System_Centralized.MasterPage
-        End Get
-    End Property
 
     ' The master key and the mode come from the query string (?{master key}=..&mode=add|copy|edit).
     ' A post of this grid is first shown to confirm ("F"); "confirm" saves it and "cancel" returns
@@ -63,7 +58,6 @@ Public Class cGrid
             Case Else
                 Table.CurrentAction = "F"
         End Select
-        form.Index = 0
     End Sub
 
     ' Saves the posted rows in one transaction: inserts the new rows that are not blank, and for
