@@ -18,20 +18,8 @@ Public Class AspNetMaker9_Travel_System_Centralized
     ' The posted form, read row by row
     Public ObjForm As cFormObj
 
-    Private Shared ReadOnly _language As New cLanguage
-    Private Shared ReadOnly _security As New cSecurity
-
-    Public Shared ReadOnly Property Language As cLanguage
-        Get
-            Return _language
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Security As cSecurity
-        Get
-            Return _security
-        End Get
-    End Property
+    Public Shared ReadOnly Language As New cLanguage
+    Public Shared ReadOnly Security As New cSecurity
 
     ' The page object of this request and the one that was current before it; kept per request.
     Public Shared Property CurrentPage As Object

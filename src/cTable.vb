@@ -88,7 +88,6 @@ End Class
 ' the SQL that reads and saves its rows.
 Public Class cTable
     Public TableVar As String
-    Public TableName As String
     Public Fields As New List(Of cField)
     Public KeyField As cField
     Public MasterKey As cField
@@ -107,7 +106,6 @@ Public Class cTable
 
     Public Sub New(tableVar As String)
         Me.TableVar = tableVar
-        TableName = tableVar
     End Sub
 
     Protected Function AddField(fldVar As String, Optional fldName As String = Nothing) As cField
@@ -152,39 +150,37 @@ Public Class cTable
     Public Function SelectCommand(conn As DbConnection) As DbCommand
         Dim where As String = "[" & MasterKey.FldName & "] = @p0"
         If CurrentFilter <> "" Then where &= " AND (" & CurrentFilter & ")"
-        Return Command(conn, "SELECT * FROM [" & TableName & "] WHERE " & where & " ORDER BY [" & KeyField.FldName & "]", New Object() {MasterKey.SessionValue})
+        Return Command(conn, "SELECT * FROM [" & TableVar & "] WHERE " & where & " ORDER BY [" & KeyField.FldName & "]", New Object() {MasterKey.SessionValue})
     End Function
 
     ' Inserts the row in CurrentValue under the master key, with Date_Add/UserID_Add where the table has them
     Public Sub Insert(conn As DbConnection, tx As DbTransaction)
         Dim columns As New List(Of String), values As New List(Of Object)
-        For Each fld As cField In Fields
-            If fld.Editable Then columns.Add(fld.FldName) : values.Add(fld.DbValue)
-        Next
+        AddSavedColumns(columns, values, "_Add")
         columns.Add(MasterKey.FldName) : values.Add(MasterKey.SessionValue)
-        AddAudit(columns, values, "_Add")
         Dim names As String = String.Join(", ", columns.Select(Function(c) "[" & c & "]"))
         Dim params As String = String.Join(", ", columns.Select(Function(c, i) "@p" & i))
-        Execute(conn, tx, "INSERT INTO [" & TableName & "] (" & names & ") VALUES (" & params & ")", values)
+        Execute(conn, tx, "INSERT INTO [" & TableVar & "] (" & names & ") VALUES (" & params & ")", values)
     End Sub
 
     ' Updates the row whose key is in KeyField.CurrentValue, with Date_Edit/UserID_Edit where the table has them
     Public Sub Update(conn As DbConnection, tx As DbTransaction)
         Dim columns As New List(Of String), values As New List(Of Object)
-        For Each fld As cField In Fields
-            If fld.Editable Then columns.Add(fld.FldName) : values.Add(fld.DbValue)
-        Next
-        AddAudit(columns, values, "_Edit")
+        AddSavedColumns(columns, values, "_Edit")
         Dim sets As String = String.Join(", ", columns.Select(Function(c, i) "[" & c & "] = @p" & i))
         values.Add(KeyField.CurrentValue) : values.Add(MasterKey.SessionValue)
-        Execute(conn, tx, "UPDATE [" & TableName & "] SET " & sets & " WHERE [" & KeyField.FldName & "] = @p" & columns.Count & " AND [" & MasterKey.FldName & "] = @p" & (columns.Count + 1), values)
+        Execute(conn, tx, "UPDATE [" & TableVar & "] SET " & sets & " WHERE [" & KeyField.FldName & "] = @p" & columns.Count & " AND [" & MasterKey.FldName & "] = @p" & (columns.Count + 1), values)
     End Sub
 
     Public Sub Delete(conn As DbConnection, tx As DbTransaction)
-        Execute(conn, tx, "DELETE FROM [" & TableName & "] WHERE [" & KeyField.FldName & "] = @p0 AND [" & MasterKey.FldName & "] = @p1", New List(Of Object) From {KeyField.CurrentValue, MasterKey.SessionValue})
+        Execute(conn, tx, "DELETE FROM [" & TableVar & "] WHERE [" & KeyField.FldName & "] = @p0 AND [" & MasterKey.FldName & "] = @p1", New List(Of Object) From {KeyField.CurrentValue, MasterKey.SessionValue})
     End Sub
 
-    Private Sub AddAudit(columns As List(Of String), values As List(Of Object), suffix As String)
+    ' The inputs of the row, then Date{suffix} and UserID{suffix} where the table has them
+    Private Sub AddSavedColumns(columns As List(Of String), values As List(Of Object), suffix As String)
+        For Each fld As cField In Fields
+            If fld.Editable Then columns.Add(fld.FldName) : values.Add(fld.DbValue)
+        Next
         If FieldByName("Date" & suffix) IsNot Nothing Then columns.Add("Date" & suffix) : values.Add(DateTime.Now)
         If FieldByName("UserID" & suffix) IsNot Nothing Then columns.Add("UserID" & suffix) : values.Add(AspNetMaker9_Travel_System_Centralized.Security.CurrentUserID)
     End Sub
