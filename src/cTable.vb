@@ -72,6 +72,7 @@ Public Class cField
     Public Sub Render(input As Boolean)
         ViewValue = CurrentValue
         If LookupSql IsNot Nothing Then
+            ViewValue = AspNetMaker9_Travel_System_Centralized.ew_HtmlEncode(CurrentValue) ' a value that no option matches shows as text
             For Each item As OrderedDictionary In LookupList()
                 If AspNetMaker9_Travel_System_Centralized.ew_NotEmpty(CurrentValue) AndAlso AspNetMaker9_Travel_System_Centralized.ew_SameStr(item(0), CurrentValue) Then ViewValue = item(1)
             Next
@@ -163,13 +164,15 @@ Public Class cTable
         Execute(conn, tx, "INSERT INTO [" & TableVar & "] (" & names & ") VALUES (" & params & ")", values)
     End Sub
 
-    ' Updates the row whose key is in KeyField.CurrentValue, with Date_Edit/UserID_Edit where the table has them
+    ' Updates the row whose key is in KeyField.CurrentValue when one of its inputs changed, with
+    ' Date_Edit/UserID_Edit where the table has them
     Public Sub Update(conn As DbConnection, tx As DbTransaction)
         Dim columns As New List(Of String), values As New List(Of Object)
         AddSavedColumns(columns, values, "_Edit")
         Dim sets As String = String.Join(", ", columns.Select(Function(c, i) "[" & c & "] = @p" & i))
+        Dim unchanged As String = String.Join(" AND ", Fields.Where(Function(fld) fld.Editable).Select(Function(fld, i) "[" & fld.FldName & "] IS @p" & i))
         values.Add(KeyField.CurrentValue) : values.Add(MasterKey.SessionValue)
-        Execute(conn, tx, "UPDATE [" & TableVar & "] SET " & sets & " WHERE [" & KeyField.FldName & "] = @p" & columns.Count & " AND [" & MasterKey.FldName & "] = @p" & (columns.Count + 1), values)
+        Execute(conn, tx, "UPDATE [" & TableVar & "] SET " & sets & " WHERE [" & KeyField.FldName & "] = @p" & columns.Count & " AND [" & MasterKey.FldName & "] = @p" & (columns.Count + 1) & " AND NOT (" & unchanged & ")", values)
     End Sub
 
     Public Sub Delete(conn As DbConnection, tx As DbTransaction)

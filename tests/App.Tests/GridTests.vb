@@ -46,6 +46,8 @@ Public Class GridTests
         Dim page As String = GetPage(grid.HostUrl(master, "add"))
         Assert.Equal(3, Regex.Matches(page, "<tr data-rowindex=""\d"" id=""r\d_").Count)
         Assert.Contains("Add Blank Row", page)
+        ' a master key that no lookup option matches shows as text
+        Assert.DoesNotContain(">R&D<", GetPage(Url & "/Admin/" & name & "grid.aspx?" & grid.MasterKey & "=R%26D&mode=add"))
         Dim form As List(Of KeyValuePair(Of String, String)) = FormOf(page)
         FillRow(grid, form, 1, "First")
         FillRow(grid, form, 3, "Third", "2")
@@ -76,32 +78,36 @@ Public Class GridTests
         Assert.Equal(2, CountShown(grid, master, "Copied"))
     End Sub
 
-    ' Job 4 and its rules: one row changed, one deleted, one added and one added then deleted
-    ' (insertdelete, not stored); the rows after the deleted one keep their index names
+    ' Job 4 and its rules: one row changed, one deleted, one left as it was (not stamped as edited),
+    ' one added and one added then deleted (insertdelete, not stored); the rows after the deleted
+    ' one keep their index names
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub Edit_UpdatesDeletesAndInsertsRows(name As String)
         Dim grid As GridInfo = Grids(name), master As Integer = NewMaster()
-        AddRows(grid, master, "Keep", "Drop")
+        AddRows(grid, master, "Keep", "Drop", "Same")
         Dim page As String = GetPage(grid.HostUrl(master, "edit"))
         Assert.Matches(InputWith(grid, 1, "Keep"), page)
         Assert.Contains("ew_DeleteGridRow", page)
         Dim form As List(Of KeyValuePair(Of String, String)) = FormOf(page)
         FillRow(grid, form, 1, "Kept")
         SetValue(form, "k2_action", "delete")
-        SetValue(form, "k3_action", "insert")
-        FillRow(grid, form, 3, "Added")
-        SetValue(form, "k4_action", "insertdelete")
-        FillRow(grid, form, 4, "Never")
-        SetValue(form, "key_count", "4")
+        SetValue(form, "k4_action", "insert")
+        FillRow(grid, form, 4, "Added")
+        SetValue(form, "k5_action", "insertdelete")
+        FillRow(grid, form, 5, "Never")
+        SetValue(form, "key_count", "5")
         Dim confirmPage As String = PostPage(grid.HostUrl(master, "edit"), form)
         Assert.DoesNotContain("name=""x2_" & grid.TextField & """", confirmPage)
-        Assert.Contains("name=""x3_" & grid.TextField & """ id=""x3_" & grid.TextField & """ value=""Added""", confirmPage)
+        Assert.Contains("name=""x4_" & grid.TextField & """ id=""x4_" & grid.TextField & """ value=""Added""", confirmPage)
         Dim confirm As List(Of KeyValuePair(Of String, String)) = FormOf(confirmPage)
         SetValue(confirm, "a_confirm", "confirm")
         Assert.Contains("Update succeeded", PostPage(grid.HostUrl(master, "edit"), confirm))
         Dim view As String = ViewGrid(grid, master)
-        Assert.Equal({1, 0, 0, 1, 0}, {"Kept", "Keep", "Drop", "Added", "Never"}.Select(Function(text) CountShown(grid, master, text)))
-        If view.Contains("Edited By") Then Assert.Matches("<div>Kept</div>[\s\S]*<div>-1</div>\s*<input type=""hidden"" name=""x_UserID_Edit""", view)
+        Assert.Equal({1, 0, 0, 1, 1, 0}, {"Kept", "Keep", "Drop", "Same", "Added", "Never"}.Select(Function(text) CountShown(grid, master, text)))
+        If view.Contains("Edited By") Then
+            Assert.Matches("<div>Kept</div>[\s\S]*<div>-1</div>\s*<input type=""hidden"" name=""x_UserID_Edit""", view)
+            Assert.Matches("<div>Same</div>(?:(?!</tr>)[\s\S])*<div>&nbsp;</div>\s*<input type=""hidden"" name=""x_UserID_Edit""", view)
+        End If
     End Sub
 
     ' Job 5: a post shows the submitted rows read-only with Confirm and Cancel, and stores nothing;
