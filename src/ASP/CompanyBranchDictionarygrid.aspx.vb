@@ -576,9 +576,9 @@ Namespace ASP
                                     ' and item 1 as the display text. Any other type writes an
                                     ' empty select.
                                     If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchDictionary.LanguageID.EditValue) Then
-                                        alwrk = CType(CompanyBranchDictionary.LanguageID.EditValue, System.Collections.ArrayList)
+                                        alwrk = CompanyBranchDictionary.LanguageID.EditValue
                                         For optionIndex As Integer = 0 To alwrk.Count - 1
-                                            odwrk = CType(alwrk(optionIndex), System.Collections.Specialized.OrderedDictionary)
+                                            odwrk = alwrk(optionIndex)
                                             If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), CompanyBranchDictionary.LanguageID.CurrentValue) Then
                                                 selwrk = " selected=""selected"""
                                                 emptywrk = False
@@ -613,9 +613,9 @@ Namespace ASP
                                     __w.Write(">" & vbCrLf)
                                     emptywrk = True
                                     If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchDictionary.LanguageID.EditValue) Then
-                                        alwrk = CType(CompanyBranchDictionary.LanguageID.EditValue, System.Collections.ArrayList)
+                                        alwrk = CompanyBranchDictionary.LanguageID.EditValue
                                         For optionIndex As Integer = 0 To alwrk.Count - 1
-                                            odwrk = CType(alwrk(optionIndex), System.Collections.Specialized.OrderedDictionary)
+                                            odwrk = alwrk(optionIndex)
                                             If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), CompanyBranchDictionary.LanguageID.CurrentValue) Then
                                                 selwrk = " selected=""selected"""
                                                 emptywrk = False
@@ -1006,9 +1006,9 @@ Namespace ASP
                         __w.Write(">" & vbCrLf)
                         emptywrk = True
                         If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchDictionary.LanguageID.EditValue) Then
-                            alwrk = CType(CompanyBranchDictionary.LanguageID.EditValue, System.Collections.ArrayList)
+                            alwrk = CompanyBranchDictionary.LanguageID.EditValue
                             For optionIndex As Integer = 0 To alwrk.Count - 1
-                                odwrk = CType(alwrk(optionIndex), System.Collections.Specialized.OrderedDictionary)
+                                odwrk = alwrk(optionIndex)
                                 If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), CompanyBranchDictionary.LanguageID.CurrentValue) Then
                                     selwrk = " selected=""selected"""
                                     emptywrk = False
