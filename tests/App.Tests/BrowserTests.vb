@@ -1,7 +1,7 @@
 Imports OpenQA.Selenium
 Imports OpenQA.Selenium.Chrome
 
-' The client jobs in headless Chromium (Debian's chromium and chromium-driver), for each grid.
+' The grids' client script in headless Chromium (Debian's chromium and chromium-driver), for each grid.
 Public Class BrowserTests
     Implements IDisposable
 
@@ -41,7 +41,7 @@ Public Class BrowserTests
         Field("x" & n & "_" & grid.TextField).SendKeys(text)
     End Sub
 
-    ' Jobs 2 and 7: blank rows, Add Blank Row, the required checks naming the field (and Sort an
+    ' Blank rows, Add Blank Row, the required checks naming the field (and Sort an
     ' integer in the contact grid), the rich text saved back, blank rows left out, Confirm
     <Theory, MemberData(NameOf(GridTests.AllGrids), MemberType:=GetType(GridTests))>
     Public Sub Add_ChecksTheRowsAndSavesThem(name As String)
@@ -76,7 +76,7 @@ Public Class BrowserTests
         If editor IsNot Nothing Then Assert.Matches("<div><p>Rich text</p>\s*</div>", view)
     End Sub
 
-    ' Job 3: copy shows the record's rows as new rows
+    ' Copy shows the record's rows as new rows
     <Theory, MemberData(NameOf(GridTests.AllGrids), MemberType:=GetType(GridTests))>
     Public Sub Copy_ShowsTheRowsAsNewRows(name As String)
         Dim grid As GridInfo = Grids(name), master As Integer = NewMaster()
@@ -87,7 +87,7 @@ Public Class BrowserTests
         Assert.Equal("2", Field("key_count").GetAttribute("value"))
     End Sub
 
-    ' Job 4: the rows editable; the delete link hides its row and marks it "delete", or
+    ' The rows editable; the delete link hides its row and marks it "delete", or
     ' "insertdelete" for a row added here; saving applies both
     <Theory, MemberData(NameOf(GridTests.AllGrids), MemberType:=GetType(GridTests))>
     Public Sub Edit_DeleteLinkHidesAndMarksTheRow(name As String)

@@ -1,4 +1,4 @@
-' The grid jobs by HTTP against the started site, for each of the four grids.
+' The grids' pages and saves by HTTP against the started site, for each of the four grids.
 Public Class GridTests
     Public Shared ReadOnly Property AllGrids As IEnumerable(Of Object())
         Get
@@ -11,7 +11,7 @@ Public Class GridTests
         Return "<(input type=""text""|textarea) name=""x" & n & "_" & grid.TextField & """[^>]*(value=""" & value & """|>" & value & "</textarea>)"
     End Function
 
-    ' Job 1: the record's rows, read-only, with lookups as text, none of another record; the script whole
+    ' The record's rows, read-only, with lookups as text, none of another record; the script whole
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub View_ListsTheMasterRecordsRowsReadOnly(name As String)
         Dim grid As GridInfo = Grids(name)
@@ -38,7 +38,7 @@ Public Class GridTests
         Assert.Contains(name & "_grid.ValidateForm", script)
     End Sub
 
-    ' Job 2: GridAddRowCount blank rows; saving stores the filled rows under the master key with the
+    ' GridAddRowCount blank rows; saving stores the filled rows under the master key with the
     ' add audit values, and skips the rows left blank
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub Add_StoresTheFilledRowsAndSkipsBlankOnes(name As String)
@@ -62,7 +62,7 @@ Public Class GridTests
         If view.Contains("Added By") Then Assert.Matches("<div>-1</div>\s*<input type=""hidden"" name=""x_UserID_Add""[\s\S]*<div>\d\d/\d\d/\d{4} \d\d:\d\d:\d\d</div>", view)
     End Sub
 
-    ' Job 3: copy shows the record's rows as new rows; saving stores them again as new rows
+    ' Copy shows the record's rows as new rows; saving stores them again as new rows
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub Copy_StoresTheRowsAgainAsNewRows(name As String)
         Dim grid As GridInfo = Grids(name), master As Integer = NewMaster()
@@ -74,11 +74,10 @@ Public Class GridTests
         Dim confirm As List(Of KeyValuePair(Of String, String)) = FormOf(PostPage(grid.HostUrl(master, "copy"), FormOf(page)))
         SetValue(confirm, "a_confirm", "confirm")
         Assert.Contains("Add succeeded", PostPage(grid.HostUrl(master, "copy"), confirm))
-        Dim view As String = ViewGrid(grid, master)
         Assert.Equal(2, CountShown(grid, master, "Copied"))
     End Sub
 
-    ' Job 4 and its rules: one row changed, one deleted, one left as it was (not stamped as edited),
+    ' Grid edit: one row changed, one deleted, one left as it was (not stamped as edited),
     ' one added and one added then deleted (insertdelete, not stored); the rows after the deleted
     ' one keep their index names
     <Theory, MemberData(NameOf(AllGrids))>
@@ -110,7 +109,7 @@ Public Class GridTests
         End If
     End Sub
 
-    ' Job 5: a post shows the submitted rows read-only with Confirm and Cancel, and stores nothing;
+    ' A post shows the submitted rows read-only with Confirm and Cancel, and stores nothing;
     ' Cancel gives the editable grid with the submitted values
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub Confirm_ShowsTheRowsAndCancelReturnsToTheEditableGrid(name As String)
@@ -131,7 +130,7 @@ Public Class GridTests
         Assert.Equal(0, CountShown(grid, master, "Typed"))
     End Sub
 
-    ' Job 6: a save that the database refuses (a required value sent empty) shows the message and the
+    ' A save that the database refuses (a required value sent empty) shows the message and the
     ' editable grid with the typed values, and stores none of the rows
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub RefusedSave_ShowsTheMessageAndStoresNothing(name As String)
@@ -147,7 +146,7 @@ Public Class GridTests
         Assert.Equal(0, CountShown(grid, master, "Valid"))
     End Sub
 
-    ' Jobs 4 and 6 together: an edit that the database refuses comes back as the edit grid with the
+    ' An edit that the database refuses comes back as the edit grid with the
     ' typed values, and a row deleted before it stays deleted when the corrected grid is saved
     <Theory, MemberData(NameOf(AllGrids))>
     Public Sub RefusedEdit_KeepsTheTypedValuesAndTheDeletedRow(name As String)
