@@ -489,8 +489,8 @@ Public Class CompanyBranchContactDictionarygrid
                             emptywrk = True
                             If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchContactDictionary.LanguageID.EditValue) Then
                                 alwrk = CompanyBranchContactDictionary.LanguageID.EditValue
-                                For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                    odwrk = alwrk(rowcntwrk)
+                                For optionIndex As Integer = 0 To alwrk.Count - 1
+                                    odwrk = alwrk(optionIndex)
                                     ' ew_SameStr compares the option key in column 0 with
                                     ' CurrentValue. Column 1 is the text shown to the user. At
                                     ' most the matching option is marked selected.
@@ -533,8 +533,8 @@ Public Class CompanyBranchContactDictionarygrid
                             emptywrk = True
                             If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchContactDictionary.LanguageID.EditValue) Then
                                 alwrk = CompanyBranchContactDictionary.LanguageID.EditValue
-                                For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                    odwrk = alwrk(rowcntwrk)
+                                For optionIndex As Integer = 0 To alwrk.Count - 1
+                                    odwrk = alwrk(optionIndex)
                                     If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), CompanyBranchContactDictionary.LanguageID.CurrentValue) Then
                                         selwrk = " selected=""selected"""
                                         emptywrk = False
@@ -1089,8 +1089,8 @@ Public Class CompanyBranchContactDictionarygrid
                     emptywrk = True
                     If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(CompanyBranchContactDictionary.LanguageID.EditValue) Then
                         alwrk = CompanyBranchContactDictionary.LanguageID.EditValue
-                        For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                            odwrk = alwrk(rowcntwrk)
+                        For optionIndex As Integer = 0 To alwrk.Count - 1
+                            odwrk = alwrk(optionIndex)
                             If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), CompanyBranchContactDictionary.LanguageID.CurrentValue) Then
                                 selwrk = " selected=""selected"""
                                 emptywrk = False

@@ -387,8 +387,8 @@ Namespace ASP
                                         emptywrk = True
                                         If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.AboutID.EditValue) Then
                                             alwrk = Company_AboutDictionary.AboutID.EditValue
-                                            For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                                odwrk = alwrk(rowcntwrk)
+                                            For optionIndex As Integer = 0 To alwrk.Count - 1
+                                                odwrk = alwrk(optionIndex)
                                                 If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.AboutID.CurrentValue) Then
                                                     selwrk = " selected=""selected"""
                                                     emptywrk = False
@@ -443,8 +443,8 @@ Namespace ASP
                                         emptywrk = True
                                         If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.AboutID.EditValue) Then
                                             alwrk = Company_AboutDictionary.AboutID.EditValue
-                                            For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                                odwrk = alwrk(rowcntwrk)
+                                            For optionIndex As Integer = 0 To alwrk.Count - 1
+                                                odwrk = alwrk(optionIndex)
                                                 If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.AboutID.CurrentValue) Then
                                                     selwrk = " selected=""selected"""
                                                     emptywrk = False
@@ -531,8 +531,8 @@ Namespace ASP
                                     emptywrk = True
                                     If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.LanguageID.EditValue) Then
                                         alwrk = Company_AboutDictionary.LanguageID.EditValue
-                                        For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                            odwrk = alwrk(rowcntwrk)
+                                        For optionIndex As Integer = 0 To alwrk.Count - 1
+                                            odwrk = alwrk(optionIndex)
                                             If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.LanguageID.CurrentValue) Then
                                                 selwrk = " selected=""selected"""
                                                 emptywrk = False
@@ -568,8 +568,8 @@ Namespace ASP
                                     emptywrk = True
                                     If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.LanguageID.EditValue) Then
                                         alwrk = Company_AboutDictionary.LanguageID.EditValue
-                                        For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                            odwrk = alwrk(rowcntwrk)
+                                        For optionIndex As Integer = 0 To alwrk.Count - 1
+                                            odwrk = alwrk(optionIndex)
                                             If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.LanguageID.CurrentValue) Then
                                                 selwrk = " selected=""selected"""
                                                 emptywrk = False
@@ -815,8 +815,8 @@ Namespace ASP
                             emptywrk = True
                             If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.AboutID.EditValue) Then
                                 alwrk = Company_AboutDictionary.AboutID.EditValue
-                                For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                    odwrk = alwrk(rowcntwrk)
+                                For optionIndex As Integer = 0 To alwrk.Count - 1
+                                    odwrk = alwrk(optionIndex)
                                     If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.AboutID.CurrentValue) Then
                                         selwrk = " selected=""selected"""
                                         emptywrk = False
@@ -869,8 +869,8 @@ Namespace ASP
                         emptywrk = True
                         If AspNetMaker9_Travel_System_Centralized.ew_IsArrayList(Company_AboutDictionary.LanguageID.EditValue) Then
                             alwrk = Company_AboutDictionary.LanguageID.EditValue
-                            For rowcntwrk As Integer = 0 To alwrk.Count - 1
-                                odwrk = alwrk(rowcntwrk)
+                            For optionIndex As Integer = 0 To alwrk.Count - 1
+                                odwrk = alwrk(optionIndex)
                                 If AspNetMaker9_Travel_System_Centralized.ew_SameStr(odwrk(0), Company_AboutDictionary.LanguageID.CurrentValue) Then
                                     selwrk = " selected=""selected"""
                                     emptywrk = False
